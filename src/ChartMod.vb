@@ -1,0 +1,248 @@
+Imports System.Windows.Forms.DataVisualization.Charting
+
+''' <summary>
+''' Works on the default instance of Form1 and its ChartIgnMap, so it draws on whichever Form1 that
+''' default instance is.
+''' </summary>
+Module ChartMod
+
+    ''' <summary>
+    ''' Run once. It renames Series(0) and adds five more series, and a second run would add names
+    ''' that already exist, which the chart rejects.
+    ''' </summary>
+    Public Sub ChartInit()
+        ' Positions are percent of the chart. A width of 80 leaves the right fifth free.
+        Form1.ChartIgnMap.ChartAreas(0).Position.X = 0
+        Form1.ChartIgnMap.ChartAreas(0).Position.Y = 0
+        Form1.ChartIgnMap.ChartAreas(0).Position.Height = 95
+        Form1.ChartIgnMap.ChartAreas(0).Position.Width = 80
+        ' Grid lines every 500 rpm with labels every 1000, so every second line is labelled. The Y
+        ' axis does the same with 2.5 and 5 degrees.
+        Form1.ChartIgnMap.ChartAreas(0).AxisX.Interval = 500
+        Form1.ChartIgnMap.ChartAreas(0).AxisX.LabelStyle.Interval = 1000
+        Form1.ChartIgnMap.ChartAreas(0).AxisX.LineWidth = 2
+        Form1.ChartIgnMap.ChartAreas(0).AxisX.MajorGrid.LineColor = Color.Silver
+        Form1.ChartIgnMap.ChartAreas(0).AxisX.MajorGrid.LineDashStyle = ChartDashStyle.Dot
+
+        Form1.ChartIgnMap.ChartAreas(0).AxisY.Interval = 2.5
+        Form1.ChartIgnMap.ChartAreas(0).AxisY.LabelStyle.Interval = 5
+        Form1.ChartIgnMap.ChartAreas(0).AxisY.LineWidth = 2
+        Form1.ChartIgnMap.ChartAreas(0).AxisY.MajorGrid.LineDashStyle = ChartDashStyle.Dot
+        Form1.ChartIgnMap.ChartAreas(0).AxisY.MajorGrid.LineColor = Color.Silver
+        Form1.ChartIgnMap.ChartAreas(0).Area3DStyle.IsRightAngleAxes = True
+
+        ' These six names are the keys DrawIgnChart1 binds data to, so a rename must be made in
+        ' both routines.
+        Form1.ChartIgnMap.Series(0).Name = "Map #1 / TPS 100%"
+        Form1.ChartIgnMap.Series("Map #1 / TPS 100%").ChartType = SeriesChartType.FastLine
+        Form1.ChartIgnMap.Series("Map #1 / TPS 100%").BorderWidth = 2
+        ' Alpha 180 of 255 lets overlapping curves show through each other.
+        Form1.ChartIgnMap.Series("Map #1 / TPS 100%").Color = Color.FromArgb(180, Color.Red)
+
+        Form1.ChartIgnMap.Series.Add("Map #1 / TPS 66%")
+        Form1.ChartIgnMap.Series("Map #1 / TPS 66%").ChartType = SeriesChartType.FastLine
+        Form1.ChartIgnMap.Series("Map #1 / TPS 66%").BorderWidth = 2
+        Form1.ChartIgnMap.Series("Map #1 / TPS 66%").Color = Color.FromArgb(180, Color.Orange)
+
+        Form1.ChartIgnMap.Series.Add("Map #1 / TPS 0-33%")
+        Form1.ChartIgnMap.Series("Map #1 / TPS 0-33%").ChartType = SeriesChartType.FastLine
+        Form1.ChartIgnMap.Series("Map #1 / TPS 0-33%").BorderWidth = 2
+        Form1.ChartIgnMap.Series("Map #1 / TPS 0-33%").Color = Color.FromArgb(180, Color.LimeGreen)
+
+        Form1.ChartIgnMap.Series.Add("Map #2 / TPS 100%")
+        Form1.ChartIgnMap.Series("Map #2 / TPS 100%").ChartType = SeriesChartType.FastLine
+        Form1.ChartIgnMap.Series("Map #2 / TPS 100%").BorderWidth = 2
+        Form1.ChartIgnMap.Series("Map #2 / TPS 100%").Color = Color.FromArgb(180, Color.Magenta)
+
+        Form1.ChartIgnMap.Series.Add("Map #2 / TPS 66%")
+        Form1.ChartIgnMap.Series("Map #2 / TPS 66%").ChartType = SeriesChartType.FastLine
+        Form1.ChartIgnMap.Series("Map #2 / TPS 66%").BorderWidth = 2
+        Form1.ChartIgnMap.Series("Map #2 / TPS 66%").Color = Color.FromArgb(180, Color.SlateGray)
+
+        Form1.ChartIgnMap.Series.Add("Map #2 / TPS 0-33%")
+        Form1.ChartIgnMap.Series("Map #2 / TPS 0-33%").ChartType = SeriesChartType.FastLine
+        Form1.ChartIgnMap.Series("Map #2 / TPS 0-33%").BorderWidth = 2
+        Form1.ChartIgnMap.Series("Map #2 / TPS 0-33%").Color = Color.FromArgb(180, Color.DeepSkyBlue)
+
+        ' Map 2 curves start hidden, but DrawIgnChart1 still binds data to them.
+        Form1.ChartIgnMap.Series("Map #2 / TPS 100%").Enabled = False
+        Form1.ChartIgnMap.Series("Map #2 / TPS 66%").Enabled = False
+        Form1.ChartIgnMap.Series("Map #2 / TPS 0-33%").Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' Arrays run from 0 to N+1 for N entered points. Index 0 holds a 0 rpm anchor, 1..N hold the
+    ''' entered points and N+1 holds an anchor at BiggestRpm + 500. For N = 3 that gives five
+    ''' points.
+    ''' </summary>
+    Public Sub DrawIgnChart1()
+        Dim A() As Decimal = New Decimal(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) {}
+        Dim B() As UInt16 = New UInt16(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) {}
+        Dim Temp As ClassDrawMap
+        Dim Temp1 As NumericUpDown
+        ' This stays 0 unless a TPS checkbox is checked, which leaves the axis ending at 500 rpm.
+        Dim BiggestRpm As UInt16 = 0
+        ' Byte counter, so the loops assume point counts of at most 255.
+        Dim Counter As Byte
+
+        Try
+            ' Only maps with at least one TPS curve checked can widen the shared speed axis. Each
+            ' check reads the rpm box at the last point index.
+            If Form1.CheckBoxMap1Tps3.Checked Or Form1.CheckBoxMap1Tps2.Checked Or Form1.CheckBoxMap1Tps1.Checked Then
+                Temp = Form1.Ign1Tps1Rpm
+                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
+                ' A value above 65535 throws here. The empty Catch then ends drawing with the
+                ' chart partly updated.
+                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
+                Temp = Form1.Ign1Tps2Rpm
+                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
+                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
+                Temp = Form1.Ign1Tps3Rpm
+                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
+                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
+                Temp = Form1.Ign1Tps1Rpm
+                Temp1 = Temp.rpm(Form1.NrIgnPointsMap2.Value)
+                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
+            End If
+            If Form1.CheckBoxMap2Tps3.Checked Or Form1.CheckBoxMap2Tps2.Checked Or Form1.CheckBoxMap2Tps1.Checked Then
+                Temp = Form1.Ign2Tps1Rpm
+                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
+                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
+                Temp = Form1.Ign2Tps2Rpm
+                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
+                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
+                Temp = Form1.Ign2Tps3Rpm
+                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
+                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
+                Temp = Form1.Ign2Tps1Rpm
+                Temp1 = Temp.rpm(Form1.NrIgnPointsMap2.Value)
+                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
+            End If
+
+            Temp = Form1.Ign1Tps1Rpm
+            For Counter = 1 To Form1.NrIgnPointsMap1.Value
+                Temp1 = Temp.rpm(Counter)
+                ' B is UInt16, so fractional rpm entries are rounded when stored.
+                B(Counter) = Temp1.Value
+            Next
+            B(0) = 0
+            ' For example, a largest rpm of 6500 puts the anchor and the axis end at 7000. A
+            ' largest rpm above 65035 overflows UInt16 here.
+            B(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) = BiggestRpm + 500
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = 0
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = BiggestRpm + 500
+            Temp = Form1.Ign1Tps1Angle
+            For Counter = 1 To Form1.NrIgnPointsMap1.Value
+                Temp1 = Temp.angle(Counter)
+                A(Counter) = Temp1.Value
+            Next
+            ' The anchors copy the first and last angles, so each curve runs flat from 0 rpm and
+            ' out to the axis end.
+            A(0) = A(1)
+            A(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) = A(Form1.NrIgnPointsMap1.Value)
+            ' Ign1Tps1 is drawn as "TPS 0-33%" and Ign1Tps3 as "TPS 100%". Binding takes the
+            ' values now, so A and B can be refilled for the next curve.
+            Form1.ChartIgnMap.Series("Map #1 / TPS 0-33%").Points.DataBindXY(B, A)
+
+            Temp = Form1.Ign1Tps2Rpm
+            For Counter = 1 To Form1.NrIgnPointsMap1.Value
+                Temp1 = Temp.rpm(Counter)
+                B(Counter) = Temp1.Value
+            Next
+            B(0) = 0
+            B(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) = BiggestRpm + 500
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = 0
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = BiggestRpm + 500
+            Temp = Form1.Ign1Tps2Angle
+            For Counter = 1 To Form1.NrIgnPointsMap1.Value
+                Temp1 = Temp.angle(Counter)
+                A(Counter) = Temp1.Value
+            Next
+            A(0) = A(1)
+            A(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) = A(Form1.NrIgnPointsMap1.Value)
+            Form1.ChartIgnMap.Series("Map #1 / TPS 66%").Points.DataBindXY(B, A)
+
+
+            Temp = Form1.Ign1Tps3Rpm
+            For Counter = 1 To Form1.NrIgnPointsMap1.Value
+                Temp1 = Temp.rpm(Counter)
+                B(Counter) = Temp1.Value
+            Next
+            B(0) = 0
+            B(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) = BiggestRpm + 500
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = 0
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = BiggestRpm + 500
+            Temp = Form1.Ign1Tps3Angle
+            For Counter = 1 To Form1.NrIgnPointsMap1.Value
+                Temp1 = Temp.angle(Counter)
+                A(Counter) = Temp1.Value
+            Next
+            A(0) = A(1)
+            A(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) = A(Form1.NrIgnPointsMap1.Value)
+            Form1.ChartIgnMap.Series("Map #1 / TPS 100%").Points.DataBindXY(B, A)
+
+            ' Resized to the Map 2 count. Every index from 0 to N+1 is rewritten before each bind,
+            ' so values kept from Map 1 are never plotted.
+            ReDim Preserve B(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1))
+            ReDim Preserve A(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1))
+
+            Temp = Form1.Ign2Tps1Rpm
+            For Counter = 1 To Form1.NrIgnPointsMap2.Value
+                Temp1 = Temp.rpm(Counter)
+                B(Counter) = Temp1.Value
+            Next
+            B(0) = 0
+            B(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1)) = BiggestRpm + 500
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = B(0)
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = BiggestRpm + 500
+            Temp = Form1.Ign2Tps1Angle
+            For Counter = 1 To Form1.NrIgnPointsMap2.Value
+                Temp1 = Temp.angle(Counter)
+                A(Counter) = Temp1.Value
+            Next
+            A(0) = A(1)
+            A(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1)) = A(Form1.NrIgnPointsMap2.Value)
+            Form1.ChartIgnMap.Series("Map #2 / TPS 0-33%").Points.DataBindXY(B, A)
+
+
+            Temp = Form1.Ign2Tps2Rpm
+            For Counter = 1 To Form1.NrIgnPointsMap2.Value
+                Temp1 = Temp.rpm(Counter)
+                B(Counter) = Temp1.Value
+            Next
+            B(0) = 0
+            B(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1)) = BiggestRpm + 500
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = B(0)
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = BiggestRpm + 500
+            Temp = Form1.Ign2Tps2Angle
+            For Counter = 1 To Form1.NrIgnPointsMap2.Value
+                Temp1 = Temp.angle(Counter)
+                A(Counter) = Temp1.Value
+            Next
+            A(0) = A(1)
+            A(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1)) = A(Form1.NrIgnPointsMap2.Value)
+            Form1.ChartIgnMap.Series("Map #2 / TPS 66%").Points.DataBindXY(B, A)
+
+            Temp = Form1.Ign2Tps3Rpm
+            For Counter = 1 To Form1.NrIgnPointsMap2.Value
+                Temp1 = Temp.rpm(Counter)
+                B(Counter) = Temp1.Value
+            Next
+            B(0) = 0
+            B(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1)) = BiggestRpm + 500
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = B(0)
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = BiggestRpm + 500
+            Temp = Form1.Ign2Tps3Angle
+            For Counter = 1 To Form1.NrIgnPointsMap2.Value
+                Temp1 = Temp.angle(Counter)
+                A(Counter) = Temp1.Value
+            Next
+            A(0) = A(1)
+            A(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1)) = A(Form1.NrIgnPointsMap2.Value)
+            Form1.ChartIgnMap.Series("Map #2 / TPS 100%").Points.DataBindXY(B, A)
+        Catch
+        End Try
+    End Sub
+
+
+End Module
