@@ -560,7 +560,7 @@ loopExit:
 
                 ' Both FTDI buffers are purged first so the ident reply is not mixed with stale
                 ' bytes.
-                If (FT_Purge(ftHandle, FT_PURGE.FT_PURGE_RX Or FT_PURGE.FT_PURGE_TX) <> FT_STATUS.FT_OK) Then
+                If (FT_Purge(ftHandle, FT_PURGE_RX Or FT_PURGE_TX) <> FT_STATUS.FT_OK) Then
                     comErr = 1
                     GoTo exitLoop
                 End If
