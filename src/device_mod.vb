@@ -21,6 +21,11 @@ Module device_mod
     ''' and 2 zero bytes, which is 18 hex characters.
     ''' </summary>
     Public Const CALIBRATION_ADDR As UInt16 = &H9
+    ''' <summary>
+    ''' ShowCalibration reads each field at DATA_START_ADDR + address - 512, and every image it is
+    ''' given starts at address 0.
+    ''' </summary>
+    Public Const DATA_START_ADDR As UInt16 = &H200
     Public Const DEVICE_VER_ADDR As UInt16 = &H0
     Public Const SOFTWARE_VER_ADDR As UInt16 = &H3
     Public Const STATIC_ANGLE_ADDR As UInt16 = &H9
