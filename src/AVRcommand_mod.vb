@@ -441,4 +441,70 @@ Module AVRcommand_mod
 
     End Sub
 
+    ''' <summary>
+    ''' Commands that AVR_SendCommand hands to the unit.
+    ''' </summary>
+    Public Enum VideoCommand As Byte
+        VcIgnTestCmd = &H54
+    End Enum
+
+    '-------------------------------------------------------------------------
+    'EEPROM blocks
+    '-------------------------------------------------------------------------
+    ''' <summary>
+    ''' Writes buffer(0) to buffer(last - first - 1) at first and on; the unit steps its address after
+    ''' each byte. Stops at the first comErr.
+    ''' </summary>
+    Public Sub WriteEep(ByVal buffer() As Byte, ByVal first As Integer, ByVal last As Integer, ByVal progressBar As ProgressBar)
+        AVR_SetAddress(first)
+        For i As Integer = 0 To last - first - 1
+            If comErr = 1 Then Exit Sub
+            AVR_WriteEeprom(buffer(i))
+            progressBar.Value = (i + 1) * 100 \ (last - first)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Reads bytes first to last - 1 as hex text, two characters a byte. Stops at the first comErr.
+    ''' </summary>
+    Public Function ReadEep(ByVal first As Integer, ByVal last As Integer, ByVal progressBar As ProgressBar) As String
+        Dim dataString As String = ""
+        Dim data As Byte
+        AVR_SetAddress(first)
+        For i As Integer = first To last - 1
+            If comErr = 1 Then Exit For
+            data = AVR_ReadEeprom()
+            If comErr = 1 Then Exit For
+            dataString = dataString & ConvertDecToStr(data)
+            progressBar.Value = (i - first + 1) * 100 \ (last - first)
+        Next
+        Return dataString
+    End Function
+
+    ''' <summary>
+    ''' The description is 16 characters, one byte each. The text box is padded with spaces to 16
+    ''' first, as Save As does, so that it equals what is read back.
+    ''' </summary>
+    Public Sub WriteDescriptionToAvr(ByVal textBox As TextBox, ByVal address As Integer)
+        textBox.Text = textBox.Text.PadRight(16)
+        AVR_SetAddress(address)
+        For i As Integer = 0 To 15
+            If comErr = 1 Then Exit Sub
+            AVR_WriteEeprom(Asc(textBox.Text(i)))
+        Next
+    End Sub
+
+    Public Function ReadDescriptionFromAvr(ByVal address As Integer) As String
+        Dim description As String = ""
+        Dim data As Byte
+        AVR_SetAddress(address)
+        For i As Integer = 0 To 15
+            If comErr = 1 Then Exit For
+            data = AVR_ReadEeprom()
+            If comErr = 1 Then Exit For
+            description = description & Chr(data)
+        Next
+        Return description
+    End Function
+
 End Module

@@ -73,6 +73,22 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 
+    ''' <summary>
+    ''' Draws one row of count fields in the group box: "rpm", "angle" or "pv" (duty).
+    ''' </summary>
+    Private Function CreateMapLine(ByVal kind As String, ByVal groupBox As GroupBox, ByVal left As Integer, ByVal top As Integer, ByVal count As Integer) As ClassDrawMap
+        Dim mapLine As New ClassDrawMap
+        Select Case kind
+            Case "rpm"
+                mapLine.DrawIgnRpm(groupBox, left, top, count)
+            Case "angle"
+                mapLine.DrawIgnAngle(groupBox, left, top, count)
+            Case "pv"
+                mapLine.DrawPvAngle(groupBox, left, top, count)
+        End Select
+        Return mapLine
+    End Function
+
 
     ''' <summary>
     ''' Saves a .zee file as four tagged fields in this order: DN (device name), DC (file id), D1
