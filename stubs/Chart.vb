@@ -9,7 +9,6 @@
 Namespace Global.System.Windows.Forms.DataVisualization.Charting
 
     Public Enum ChartDashStyle
-        NotSet
         Dot
     End Enum
 
