@@ -101,18 +101,18 @@ Module ChartMod
                 Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
                 If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
                 Temp = Form1.Ign1Tps1Rpm
-                Temp1 = Temp.rpm(Form1.NrIgnPointsMap2.Value)
+                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
                 If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
             End If
             If Form1.CheckBoxMap2Tps3.Checked Or Form1.CheckBoxMap2Tps2.Checked Or Form1.CheckBoxMap2Tps1.Checked Then
                 Temp = Form1.Ign2Tps1Rpm
-                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
+                Temp1 = Temp.rpm(Form1.NrIgnPointsMap2.Value)
                 If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
                 Temp = Form1.Ign2Tps2Rpm
-                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
+                Temp1 = Temp.rpm(Form1.NrIgnPointsMap2.Value)
                 If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
                 Temp = Form1.Ign2Tps3Rpm
-                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
+                Temp1 = Temp.rpm(Form1.NrIgnPointsMap2.Value)
                 If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
                 Temp = Form1.Ign2Tps1Rpm
                 Temp1 = Temp.rpm(Form1.NrIgnPointsMap2.Value)
