@@ -504,6 +504,7 @@ ReadError:
         If (comErr = 1) Then
             LabelRead.BackColor = Color.Salmon
             LabelRead.Text = "error"
+            EnableAllFunctions(True)
             GoTo loopExit
         End If
 

@@ -92,6 +92,7 @@ Public Class RuleTests
         Assert.Equal("error", form.LabelProgram.Text)
         form.ButtonRead.PerformClick()
         Assert.Equal("error", form.LabelRead.Text)
+        Assert.True(form.TextBoxDescription.Enabled AndAlso form.AboutToolStripMenuItem.Enabled)
         Assert.Equal("Unchanged       ", form.TextBoxDescription.Text)
         Assert.Equal(44D, Field(form.Ign1Tps1Angle.Angle, 2).Value)
     End Sub
