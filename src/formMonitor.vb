@@ -7,7 +7,7 @@ Public Class FormMonitor
 
     ''' <summary>
     ''' Reads all values in one pass over the serial link. Any comErr restarts the whole pass, and
-    ''' the tenth failure closes the window.
+    ''' the tenth failure, or Exit, closes the window.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
@@ -144,9 +144,9 @@ Restart:
 
         Exit Sub
 Endcom:
-        ' statusComm is local, so each tick gets up to 10 attempts.
+        ' statusComm is local, so each tick gets up to 10 attempts. Exit closes at once.
         statusComm = statusComm + 1
-        If statusComm < 10 Then GoTo Restart
+        If statusComm < 10 And ExitButton = 0 Then GoTo Restart
 
         Timer1.Enabled = False
         Form1.Enabled = True
