@@ -43,11 +43,14 @@ Partial Public Class Form1
         ' Get size of region copied (entire form)
         Dim s As Size = Me.Size
         ' Create the memory image
+        If memoryImage IsNot Nothing Then memoryImage.Dispose()
         memoryImage = New Bitmap(s.Width, s.Height, myGraphics)
         ' Get the memory image's graphics
         Dim memoryGraphics As Graphics = Graphics.FromImage(memoryImage)
         ' Copy the form's graphics to the memory image
         memoryGraphics.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, s)
+        memoryGraphics.Dispose()
+        myGraphics.Dispose()
     End Sub
 
     Private Sub printDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles printDocument1.PrintPage
