@@ -84,7 +84,8 @@ Module AVRcommand_mod
         Dim ftStatus As UInteger
         ftStatus = D2XX_mod.FT_GetModemStatus(ftHandle, commStatus)
         If (ftStatus <> D2XX_mod.FT_STATUS.FT_OK) Then
-            ' A failed status read also returns 0, the same value as CTS low.
+            ' A failed status read sets comErr and also returns 0, the same value as CTS low.
+            comErr = 1
             Return 0
         End If
         'get cts status
