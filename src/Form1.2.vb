@@ -229,9 +229,14 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             strFilename = OpenFileDialog1.FileName
-            Dim reader As New StreamReader(strFilename)
-            FileContent = reader.ReadToEnd()
-            reader.Close()
+            Try
+                Using reader As New StreamReader(strFilename)
+                    FileContent = reader.ReadToEnd()
+                End Using
+            Catch
+                MsgBox("Error!", MsgBoxStyle.OkOnly, "Error!")
+                Exit Sub
+            End Try
         End If
 
         ' The text is still empty when the dialog was cancelled or the file has no content. Both
@@ -279,7 +284,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         End Try
 
         ' The id must equal the value Save writes under "DC:".
-        If (CDbl(FileContent.Substring(Devid, DevidLen)) <> 423) Then
+        If (Not IsNumeric(FileContent.Substring(Devid, DevidLen))) OrElse (CDbl(FileContent.Substring(Devid, DevidLen)) <> 423) Then
             MsgBox("Incompatible data!", MsgBoxStyle.OkOnly, "Error!")
             Exit Sub
 
