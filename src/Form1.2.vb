@@ -406,6 +406,9 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         ' the 820 characters from offset 18 are compared, which is the same span that was written.
         ContentReadFromFlash = ReadEep(0, 419, ProgressBar)
 
+        If (comErr = 1) Then
+            GoTo PrepareError
+        End If
 
         If (ContentToWriteToFlash.Substring(18, 820) = ContentReadFromFlash.Substring(18, 820)) Then
             ' New settings are applied only after the read-back matches.
