@@ -445,8 +445,8 @@ Module AVRcommand_mod
     ''' <summary>
     ''' Commands that AVR_SendCommand hands to the unit.
     ''' </summary>
-    Public Enum VideoCommand As Byte
-        VcIgnTestCmd = &H54
+    Public Enum AvrCommand As Byte
+        IgnTestCmd = &H54
     End Enum
 
     '-------------------------------------------------------------------------

@@ -449,7 +449,7 @@ Partial Public Class Form1
     Private Sub ButtonIgnitionTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonIgnitionTest.Click
         ' Each click sends one ignition test command, with no confirmation and no check that a
         ' connection is open.
-        AVR_SendCommand(VideoCommand.VcIgnTestCmd)
+        AVR_SendCommand(AvrCommand.IgnTestCmd)
     End Sub
 
 

@@ -170,7 +170,7 @@ Module D2XX_mod
                 UnitLiveData(unitAddress Mod UnitLiveData.Length) = data
                 unitAddress += 1
             Case &H43
-                If data = VideoCommand.VcIgnTestCmd Then
+                If data = AvrCommand.IgnTestCmd Then
                     UnitIgnitionTests += 1
                     Console.WriteLine("unit: ignition test fired")
                 End If
