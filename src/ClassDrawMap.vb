@@ -25,16 +25,14 @@ Public Class ClassDrawMap
 
         For cont = 0 To NrOfControls - 1
             Dim txt As New Label
-            Dim pointText As String = ""
             txt.Font = New Font(0, 8)
             txt.Font = New Font(txt.Font, FontStyle.Regular)
             txt.Width = componentWidth
             txt.Height = 13
-            txt.Left = left + (cont * (componentWidth + 2))
+            txt.Left = left + (cont * (componentWidth + componentSpacer))
             txt.Top = top
             txt.TextAlign = ContentAlignment.MiddleCenter
-            pointText = CStr(cont + 1)
-            txt.Text = pointText
+            txt.Text = CStr(cont + 1)
             forma.Controls.Add(txt)
         Next
 
@@ -56,7 +54,7 @@ Public Class ClassDrawMap
             formControl.Minimum = 0
             formControl.DecimalPlaces = 1
             formControl.Width = componentWidth
-            formControl.Left = left + (cont * (componentWidth + 2))
+            formControl.Left = left + (cont * (componentWidth + componentSpacer))
             formControl.Top = top
             formControl.BorderStyle = BorderStyle.None
             ' Value is set after Minimum and Maximum because NumericUpDown rejects values outside
@@ -73,7 +71,7 @@ Public Class ClassDrawMap
         txt.Top = top
         ' The unit label sits right after the last field. With left 10 and eight fields, it lands
         ' at 10 + 8 * 57 = 466.
-        txt.Left = left + (NrOfControls * (componentWidth + 2))
+        txt.Left = left + (NrOfControls * (componentWidth + componentSpacer))
         txt.Font = New Font("0", 8, FontStyle.Regular)
         txt.Width = 30
         txt.Height = 13
@@ -95,7 +93,7 @@ Public Class ClassDrawMap
             formControl.Maximum = 25000
             formControl.Minimum = 100
             formControl.Width = componentWidth
-            formControl.Left = left + (cont * (componentWidth + 2))
+            formControl.Left = left + (cont * (componentWidth + componentSpacer))
             formControl.Top = top
             formControl.BorderStyle = BorderStyle.None
             ' Defaults step by 1000 per field, so eight fields run 1000 to 8000. Setting this
@@ -108,7 +106,7 @@ Public Class ClassDrawMap
 
         txt = New Label
         txt.Top = top
-        txt.Left = left + (NrOfControls * (componentWidth + 2))
+        txt.Left = left + (NrOfControls * (componentWidth + componentSpacer))
         txt.Font = New Font("0", 8, FontStyle.Regular)
         txt.Width = 35
         txt.Height = 13
@@ -133,7 +131,7 @@ Public Class ClassDrawMap
             formControl.DecimalPlaces = 0
             formControl.Width = componentWidth
             formControl.Height = componentHeight
-            formControl.Left = left + (cont * (componentWidth + 2))
+            formControl.Left = left + (cont * (componentWidth + componentSpacer))
             formControl.Top = top
             formControl.BorderStyle = BorderStyle.None
             formControl.Value = 0
@@ -145,7 +143,7 @@ Public Class ClassDrawMap
 
         txt = New Label
         txt.Top = top
-        txt.Left = left + (NrOfControls * (componentWidth + 2))
+        txt.Left = left + (NrOfControls * (componentWidth + componentSpacer))
         txt.Font = New Font("0", 8, FontStyle.Regular)
         txt.Width = 30
         txt.Height = 13

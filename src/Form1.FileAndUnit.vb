@@ -43,17 +43,17 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         InitY = 31
         ' Solenoid maps have a fixed 8 points. Their point labels sit at x = 4 and y = 31 - 18 + 1
         ' = 14, just above the RPM row.
-        drawmap.DrawPointLabel(GroupBoxSolenoidTps3, (InitX - 3), InitY - 18 + 1, 8)
-        SolTps3Rpm = CreateMapLine("rpm", GroupBoxSolenoidTps3, InitX, InitY, 8)
-        SolTps3Pw = CreateMapLine("pv", GroupBoxSolenoidTps3, InitX, InitY + 20, 8)
+        drawmap.DrawPointLabel(GroupBoxSolenoidTps3, (InitX - 3), InitY - 18 + 1, NrOfSolControls)
+        SolTps3Rpm = CreateMapLine("rpm", GroupBoxSolenoidTps3, InitX, InitY, NrOfSolControls)
+        SolTps3Pw = CreateMapLine("pv", GroupBoxSolenoidTps3, InitX, InitY + 20, NrOfSolControls)
 
-        drawmap.DrawPointLabel(GroupBoxSolenoidTps2, (InitX - 3), InitY - 18 + 1, 8)
-        SolTps2Rpm = CreateMapLine("rpm", GroupBoxSolenoidTps2, InitX, InitY, 8)
-        SolTps2Pw = CreateMapLine("pv", GroupBoxSolenoidTps2, InitX, InitY + 20, 8)
+        drawmap.DrawPointLabel(GroupBoxSolenoidTps2, (InitX - 3), InitY - 18 + 1, NrOfSolControls)
+        SolTps2Rpm = CreateMapLine("rpm", GroupBoxSolenoidTps2, InitX, InitY, NrOfSolControls)
+        SolTps2Pw = CreateMapLine("pv", GroupBoxSolenoidTps2, InitX, InitY + 20, NrOfSolControls)
 
-        drawmap.DrawPointLabel(GroupBoxSolenoidTps1, (InitX - 3), InitY - 18 + 1, 8)
-        SolTps1Rpm = CreateMapLine("rpm", GroupBoxSolenoidTps1, InitX, InitY, 8)
-        SolTps1Pw = CreateMapLine("pv", GroupBoxSolenoidTps1, InitX, InitY + 20, 8)
+        drawmap.DrawPointLabel(GroupBoxSolenoidTps1, (InitX - 3), InitY - 18 + 1, NrOfSolControls)
+        SolTps1Rpm = CreateMapLine("rpm", GroupBoxSolenoidTps1, InitX, InitY, NrOfSolControls)
+        SolTps1Pw = CreateMapLine("pv", GroupBoxSolenoidTps1, InitX, InitY + 20, NrOfSolControls)
 
 
         ManageControls()
@@ -97,7 +97,6 @@ ByVal e As System.EventArgs) Handles MyBase.Load
     ''' </summary>
     Private Sub SaveToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem1.Click
         Dim ContentToWriteToFile As String
-        Dim Devidtxt As String = CStr(423UI)
 
         ' All three RPM point checks run before anything is built, so a map that fails them never
         ' reaches a file.
@@ -119,12 +118,12 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
 
-            ContentToWriteToFile = "DN:PDCI-R11T " & vbCrLf
+            ContentToWriteToFile = "DN:" & DEVICE_NAME & " " & vbCrLf
 
 
             ' The space after the id ends that field. Loading counts characters from "DC:" up to
             ' the first space, so without it the id could not be read back.
-            ContentToWriteToFile = ContentToWriteToFile & "DC:" & Devidtxt & " " & vbCrLf
+            ContentToWriteToFile = ContentToWriteToFile & "DC:" & DEVICE_CODE & " " & vbCrLf
 
 
             ' Loading takes exactly 16 characters after "D1:", so a shorter description is padded
@@ -241,7 +240,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The text is still empty when the dialog was cancelled or the file has no content. Both
         ' cases end here.
-        If (FileContent.Length = Nothing) Then
+        If (FileContent.Length = 0) Then
             Exit Sub
         End If
 
@@ -253,7 +252,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
                 DevidSrc = Func_mod.GetDataPosition(FileContent, "01:", 0)
                 DevidLen = Func_mod.GetDataLength(FileContent, DevidSrc)
                 DevidData = FileContent.Substring(DevidSrc, DevidLen)
-                If (DevidData <> "PDCI-R11T") Then
+                If (DevidData <> DEVICE_NAME) Then
 
 
                     MsgBox("Incompatible data!", vbOKOnly, "Error!")
@@ -284,7 +283,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         End Try
 
         ' The id must equal the value Save writes under "DC:".
-        If (Not IsNumeric(FileContent.Substring(Devid, DevidLen))) OrElse (CDbl(FileContent.Substring(Devid, DevidLen)) <> 423) Then
+        If (Not IsNumeric(FileContent.Substring(Devid, DevidLen))) OrElse (CDbl(FileContent.Substring(Devid, DevidLen)) <> DEVICE_CODE) Then
             MsgBox("Incompatible data!", MsgBoxStyle.OkOnly, "Error!")
             Exit Sub
 
@@ -324,7 +323,6 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ContentToWriteToFlash As String = ""
         Dim ContentReadFromFlash As String
         Dim DecBuff(2048) As Byte
-        Dim bByte As Byte
 
         ' Without a USB link, this jumps to loopExit and skips validation and all device traffic.
         If ftConnectStatus = 0 Then
@@ -360,18 +358,14 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         ProgressBar.Visible = True
 
 
-        'Temporary Value to programming
-        bByte = 0
-
-
         ' The description is written first and read back from the same address. A mismatch stops
         ' the operation before any calibration byte is sent.
-        WriteDescriptionToAvr(TextBoxDescription, 1008)
+        WriteDescriptionToAvr(TextBoxDescription, DESCRIPTION_ADDR)
 
 
 
 
-        If (TextBoxDescription.Text <> ReadDescriptionFromAvr(1008)) Then
+        If (TextBoxDescription.Text <> ReadDescriptionFromAvr(DESCRIPTION_ADDR)) Then
             comErr = 1
             GoTo PrepareError
         End If
@@ -391,7 +385,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
         LabelProgram.Text = "programming"
 
 
-        WriteEep(DecBuff, 9, 419, ProgressBar)
+        WriteEep(DecBuff, CALIBRATION_ADDR, LAST_AVR_ADDR, ProgressBar)
 
         If (comErr = 1) Then
             GoTo PrepareError
@@ -404,7 +398,7 @@ ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The read starts at 0, so its string lines up with the CollectCalibration offsets. Only
         ' the 820 characters from offset 18 are compared, which is the same span that was written.
-        ContentReadFromFlash = ReadEep(0, 419, ProgressBar)
+        ContentReadFromFlash = ReadEep(0, LAST_AVR_ADDR, ProgressBar)
 
         If (comErr = 1) Then
             GoTo PrepareError
@@ -461,11 +455,11 @@ focusExit:
 
         ' Description from AVR
 
-        DescriptionRead = ReadDescriptionFromAvr(1008)
+        DescriptionRead = ReadDescriptionFromAvr(DESCRIPTION_ADDR)
 
         ' The description is read twice. Any difference between the two reads is treated as a
         ' communication error.
-        If (DescriptionRead <> ReadDescriptionFromAvr(1008)) Then
+        If (DescriptionRead <> ReadDescriptionFromAvr(DESCRIPTION_ADDR)) Then
             comErr = 1
             GoTo ReadError
         End If
@@ -479,7 +473,7 @@ focusExit:
         LabelRead.Text = "reading"
         Application.DoEvents()
 
-        CalibrationContent = ReadEep(0, 419, ProgressBar)
+        CalibrationContent = ReadEep(0, LAST_AVR_ADDR, ProgressBar)
 
         If (comErr = 1) Then
             GoTo ReadError
@@ -492,7 +486,7 @@ focusExit:
 
         ' The calibration is also read a second time and must match the first read exactly before
         ' it is shown.
-        If (CalibrationContent <> ReadEep(0, 419, ProgressBar)) Then
+        If (CalibrationContent <> ReadEep(0, LAST_AVR_ADDR, ProgressBar)) Then
             comErr = 1
         End If
 
@@ -653,7 +647,7 @@ exitConnect:
 
                 ' Read, Program and the monitor are enabled only for this exact ident, the same
                 ' name that files are checked against.
-                If (AvrDeviceVerTxt = "PDCI-R11T") Then
+                If (AvrDeviceVerTxt = DEVICE_NAME) Then
                     TextBoxAVRconnect.Text = AvrDeviceVerTxt
                     ButtonRead.Enabled = True
                     ButtonProgram.Enabled = True
@@ -663,7 +657,7 @@ exitConnect:
 
                 End If
 
-                If (AvrDeviceVerTxt <> "PDCI-R11T") Then
+                If (AvrDeviceVerTxt <> DEVICE_NAME) Then
                     TextBoxAVRconnect.Text = "not supported"
                     ButtonRead.Enabled = False
                     ButtonProgram.Enabled = False

@@ -76,7 +76,7 @@ ErrCom:
 
         Form1.TpsOpen.Value = LabelTps.Text
 
-        AVR_SetAddress(358 - 13)
+        AVR_SetAddress(TPS_MAX_ADDR)
         If comErr = &H1 Then
             GoTo ErrCom
         End If

@@ -102,13 +102,10 @@ Module device_mod
     ' Private functions
 
     Private Sub ShowAngleArray(ByVal array As ClassDrawMap, ByVal NrOfControls As Integer, ByVal addr As UInt16, ByVal dString As String)
-        Dim tempobject As ClassDrawMap
-        Dim counter As Integer = 0
         Dim controlobject As NumericUpDown
-        tempobject = array
 
         For i As Byte = 0 To (NrOfControls - 1) Step 1
-            controlobject = tempobject.Angle(i + 1)
+            controlobject = array.Angle(i + 1)
             controlobject.Value = Convert16StrToDec(dString.Substring((addr + (i * 2)) * 2, (4))) / 10
         Next
 
@@ -119,14 +116,10 @@ Module device_mod
     ''' as 11500, and one byte caps a point at 25500.
     ''' </summary>
     Private Sub ShowRpmArray(ByVal array As ClassDrawMap, ByVal NrOfControls As Integer, ByVal addr As UInt16, ByVal dString As String)
-        Dim tempobject As ClassDrawMap
         Dim controlobject As NumericUpDown
-        Dim counter As Integer = 0
-
-        tempobject = array
 
         For i As Byte = 0 To (NrOfControls - 1) Step 1
-            controlobject = tempobject.Rpm(i + 1)
+            controlobject = array.Rpm(i + 1)
             controlobject.Value = ConvertStrToDec(dString.Substring((addr + i) * 2, (2))) * 100
         Next
 
@@ -136,12 +129,9 @@ Module device_mod
     ''' Fills duty controls from one byte per point, with no scaling.
     ''' </summary>
     Private Sub ShowPercentArray(ByVal array As ClassDrawMap, ByVal NrOfControls As Integer, ByVal addr As UInt16, ByVal dString As String)
-        Dim tempobject As ClassDrawMap
         Dim controlobject As NumericUpDown
-        Dim counter As Integer = 0
-        tempobject = array
         For i As Byte = 0 To (NrOfControls - 1) Step 1
-            controlobject = tempobject.Pv(i + 1)
+            controlobject = array.Pv(i + 1)
             controlobject.Value = CInt(ConvertStrToDec(dString.Substring((addr + i) * 2, (2))))
         Next
     End Sub
@@ -152,7 +142,6 @@ Module device_mod
     ''' the string, not at its bare address.
     ''' </summary>
     Public Sub ShowCalibration(ByVal dataString As String)
-        Dim counter As Integer = 0
 
         ' Any failure, such as a string too short for a Substring or a value a control rejects,
         ' drops into the single Catch. Fields set before the failing one keep their new values,
@@ -169,21 +158,21 @@ Module device_mod
 
             ' The +24 skips the first 24-byte slot of each angle block, which holds the extra copy
             ' of map 1 written by CollectCalibration.
-            ShowAngleArray(Form1.Ign1Tps1Angle, 12, DATA_START_ADDR + ANGLE_TPS1_ADDR - 512 + 24, dataString)
-            ShowAngleArray(Form1.Ign2Tps1Angle, 12, DATA_START_ADDR + ANGLE_TPS1_ADDR - 512 + 48, dataString)
-            ShowAngleArray(Form1.Ign1Tps2Angle, 12, DATA_START_ADDR + ANGLE_TPS2_ADDR - 512 + 24, dataString)
-            ShowAngleArray(Form1.Ign2Tps2Angle, 12, DATA_START_ADDR + ANGLE_TPS2_ADDR - 512 + 48, dataString)
-            ShowAngleArray(Form1.Ign1Tps3Angle, 12, DATA_START_ADDR + ANGLE_TPS3_ADDR - 512 + 24, dataString)
-            ShowAngleArray(Form1.Ign2Tps3Angle, 12, DATA_START_ADDR + ANGLE_TPS3_ADDR - 512 + 48, dataString)
+            ShowAngleArray(Form1.Ign1Tps1Angle, Form1.NrOfIgnControls, DATA_START_ADDR + ANGLE_TPS1_ADDR - 512 + 24, dataString)
+            ShowAngleArray(Form1.Ign2Tps1Angle, Form1.NrOfIgnControls, DATA_START_ADDR + ANGLE_TPS1_ADDR - 512 + 48, dataString)
+            ShowAngleArray(Form1.Ign1Tps2Angle, Form1.NrOfIgnControls, DATA_START_ADDR + ANGLE_TPS2_ADDR - 512 + 24, dataString)
+            ShowAngleArray(Form1.Ign2Tps2Angle, Form1.NrOfIgnControls, DATA_START_ADDR + ANGLE_TPS2_ADDR - 512 + 48, dataString)
+            ShowAngleArray(Form1.Ign1Tps3Angle, Form1.NrOfIgnControls, DATA_START_ADDR + ANGLE_TPS3_ADDR - 512 + 24, dataString)
+            ShowAngleArray(Form1.Ign2Tps3Angle, Form1.NrOfIgnControls, DATA_START_ADDR + ANGLE_TPS3_ADDR - 512 + 48, dataString)
 
             ' The +12 skips the first 12-byte slot of each RPM block, which holds the extra copy
             ' of map 1.
-            ShowRpmArray(Form1.Ign1Tps1Rpm, 12, DATA_START_ADDR + REV_TPS1_ADDR - 512 + 12, dataString)
-            ShowRpmArray(Form1.Ign2Tps1Rpm, 12, DATA_START_ADDR + REV_TPS1_ADDR - 512 + 24, dataString)
-            ShowRpmArray(Form1.Ign1Tps2Rpm, 12, DATA_START_ADDR + REV_TPS2_ADDR - 512 + 12, dataString)
-            ShowRpmArray(Form1.Ign2Tps2Rpm, 12, DATA_START_ADDR + REV_TPS2_ADDR - 512 + 24, dataString)
-            ShowRpmArray(Form1.Ign1Tps3Rpm, 12, DATA_START_ADDR + REV_TPS3_ADDR - 512 + 12, dataString)
-            ShowRpmArray(Form1.Ign2Tps3Rpm, 12, DATA_START_ADDR + REV_TPS3_ADDR - 512 + 24, dataString)
+            ShowRpmArray(Form1.Ign1Tps1Rpm, Form1.NrOfIgnControls, DATA_START_ADDR + REV_TPS1_ADDR - 512 + 12, dataString)
+            ShowRpmArray(Form1.Ign2Tps1Rpm, Form1.NrOfIgnControls, DATA_START_ADDR + REV_TPS1_ADDR - 512 + 24, dataString)
+            ShowRpmArray(Form1.Ign1Tps2Rpm, Form1.NrOfIgnControls, DATA_START_ADDR + REV_TPS2_ADDR - 512 + 12, dataString)
+            ShowRpmArray(Form1.Ign2Tps2Rpm, Form1.NrOfIgnControls, DATA_START_ADDR + REV_TPS2_ADDR - 512 + 24, dataString)
+            ShowRpmArray(Form1.Ign1Tps3Rpm, Form1.NrOfIgnControls, DATA_START_ADDR + REV_TPS3_ADDR - 512 + 12, dataString)
+            ShowRpmArray(Form1.Ign2Tps3Rpm, Form1.NrOfIgnControls, DATA_START_ADDR + REV_TPS3_ADDR - 512 + 24, dataString)
 
             ' Byte +0 holds the extra copy of the map 1 count and is not read.
             Form1.NrIgnPointsMap1.Text = ConvertStrToDec(dataString.Substring((DATA_START_ADDR + NR_IGN_POINTS_ADDR - 512 + 1) * 2, (2)))
@@ -195,13 +184,13 @@ Module device_mod
             Form1.TpsOpen.Text = Convert16StrToDec(dataString.Substring((DATA_START_ADDR + TPS_MAX_ADDR - 512) * 2, (4)))
 
             ' The three solenoid tables follow one another, so TPS band n starts at 8 × (n - 1).
-            ShowRpmArray(Form1.SolTps1Rpm, 8, DATA_START_ADDR + DUTY_SOL_REV_ADDR - 512, dataString)
-            ShowRpmArray(Form1.SolTps2Rpm, 8, DATA_START_ADDR + DUTY_SOL_REV_ADDR - 512 + 8, dataString)
-            ShowRpmArray(Form1.SolTps3Rpm, 8, DATA_START_ADDR + DUTY_SOL_REV_ADDR - 512 + 16, dataString)
+            ShowRpmArray(Form1.SolTps1Rpm, Form1.NrOfSolControls, DATA_START_ADDR + DUTY_SOL_REV_ADDR - 512, dataString)
+            ShowRpmArray(Form1.SolTps2Rpm, Form1.NrOfSolControls, DATA_START_ADDR + DUTY_SOL_REV_ADDR - 512 + 8, dataString)
+            ShowRpmArray(Form1.SolTps3Rpm, Form1.NrOfSolControls, DATA_START_ADDR + DUTY_SOL_REV_ADDR - 512 + 16, dataString)
 
-            ShowPercentArray(Form1.SolTps1Pw, 8, DATA_START_ADDR + DUTY_SOL_PW_ADDR - 512, dataString)
-            ShowPercentArray(Form1.SolTps2Pw, 8, DATA_START_ADDR + DUTY_SOL_PW_ADDR - 512 + 8, dataString)
-            ShowPercentArray(Form1.SolTps3Pw, 8, DATA_START_ADDR + DUTY_SOL_PW_ADDR - 512 + 16, dataString)
+            ShowPercentArray(Form1.SolTps1Pw, Form1.NrOfSolControls, DATA_START_ADDR + DUTY_SOL_PW_ADDR - 512, dataString)
+            ShowPercentArray(Form1.SolTps2Pw, Form1.NrOfSolControls, DATA_START_ADDR + DUTY_SOL_PW_ADDR - 512 + 8, dataString)
+            ShowPercentArray(Form1.SolTps3Pw, Form1.NrOfSolControls, DATA_START_ADDR + DUTY_SOL_PW_ADDR - 512 + 16, dataString)
 
             ' Shift light is stored in hundreds of RPM, while the two shift bytes are unscaled.
             ' All three go to module fields because there is no control for them.
@@ -272,55 +261,55 @@ Module device_mod
         ' Map 1 is written twice to fill the first 24-byte slot of the 72-byte block.
         ' ShowCalibration skips that slot, so removing one of these loops would move map 2 and
         ' everything after it down by 24 bytes.
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Angle(i + 1)
             dataString = dataString & (Convert16DecToStr(controlobject.Value * 10))
         Next
 
         tempobject = Form1.Ign1Tps1Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Angle(i + 1)
             dataString = dataString & (Convert16DecToStr(controlobject.Value * 10))
         Next
 
         tempobject = Form1.Ign2Tps1Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Angle(i + 1)
             dataString = dataString & (Convert16DecToStr(controlobject.Value * 10))
         Next
 
         tempobject = Form1.Ign1Tps2Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Angle(i + 1)
             dataString = dataString & (Convert16DecToStr(controlobject.Value * 10))
         Next
 
         tempobject = Form1.Ign1Tps2Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Angle(i + 1)
             dataString = dataString & (Convert16DecToStr(controlobject.Value * 10))
         Next
 
         tempobject = Form1.Ign2Tps2Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Angle(i + 1)
             dataString = dataString & (Convert16DecToStr(controlobject.Value * 10))
         Next
 
         tempobject = Form1.Ign1Tps3Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Angle(i + 1)
             dataString = dataString & (Convert16DecToStr(controlobject.Value * 10))
         Next
 
         tempobject = Form1.Ign1Tps3Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Angle(i + 1)
             dataString = dataString & (Convert16DecToStr(controlobject.Value * 10))
         Next
 
         tempobject = Form1.Ign2Tps3Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Angle(i + 1)
             dataString = dataString & (Convert16DecToStr(controlobject.Value * 10))
         Next
@@ -329,54 +318,54 @@ Module device_mod
 
         tempobject = Form1.Ign1Tps1Rpm
         ' Same layout as the angles: map 1 twice, then map 2, for 36 bytes per TPS block.
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Rpm(i + 1)
             dataString = dataString & (ConvertDecToStr(controlobject.Value / 100))
         Next
         tempobject = Form1.Ign1Tps1Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Rpm(i + 1)
             dataString = dataString & (ConvertDecToStr(controlobject.Value / 100))
         Next
 
         tempobject = Form1.Ign2Tps1Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Rpm(i + 1)
             dataString = dataString & (ConvertDecToStr(controlobject.Value / 100))
         Next
 
         tempobject = Form1.Ign1Tps2Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Rpm(i + 1)
             dataString = dataString & (ConvertDecToStr(controlobject.Value / 100))
         Next
 
         tempobject = Form1.Ign1Tps2Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Rpm(i + 1)
             dataString = dataString & (ConvertDecToStr(controlobject.Value / 100))
         Next
 
         tempobject = Form1.Ign2Tps2Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Rpm(i + 1)
             dataString = dataString & (ConvertDecToStr(controlobject.Value / 100))
         Next
 
         tempobject = Form1.Ign1Tps3Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Rpm(i + 1)
             dataString = dataString & (ConvertDecToStr(controlobject.Value / 100))
         Next
 
         tempobject = Form1.Ign1Tps3Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Rpm(i + 1)
             dataString = dataString & (ConvertDecToStr(controlobject.Value / 100))
         Next
 
         tempobject = Form1.Ign2Tps3Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             controlobject = tempobject.Rpm(i + 1)
             dataString = dataString & (ConvertDecToStr(controlobject.Value / 100))
         Next
@@ -395,37 +384,37 @@ Module device_mod
         tempobject = Form1.SolTps1Rpm
         ' Solenoid RPM tables for all three bands come first, then all three duty tables, matching
         ' DUTY_SOL_REV_ADDR and DUTY_SOL_PW_ADDR.
-        For i As Byte = 0 To 7 Step 1
+        For i As Byte = 0 To Form1.NrOfSolControls - 1 Step 1
             controlobject = tempobject.Rpm(i + 1)
             dataString = dataString & ConvertDecToStr(controlobject.Value / 100)
         Next
 
         tempobject = Form1.SolTps2Rpm
-        For i As Byte = 0 To 7 Step 1
+        For i As Byte = 0 To Form1.NrOfSolControls - 1 Step 1
             controlobject = tempobject.Rpm(i + 1)
             dataString = dataString & ConvertDecToStr(controlobject.Value / 100)
         Next
 
         tempobject = Form1.SolTps3Rpm
-        For i As Byte = 0 To 7 Step 1
+        For i As Byte = 0 To Form1.NrOfSolControls - 1 Step 1
             controlobject = tempobject.Rpm(i + 1)
             dataString = dataString & ConvertDecToStr(controlobject.Value / 100)
         Next
 
         tempobject = Form1.SolTps1Pw
-        For i As Byte = 0 To 7 Step 1
+        For i As Byte = 0 To Form1.NrOfSolControls - 1 Step 1
             controlobject = tempobject.Pv(i + 1)
             dataString = dataString & ConvertDecToStr(controlobject.Value)
         Next
 
         tempobject = Form1.SolTps2Pw
-        For i As Byte = 0 To 7 Step 1
+        For i As Byte = 0 To Form1.NrOfSolControls - 1 Step 1
             controlobject = tempobject.Pv(i + 1)
             dataString = dataString & ConvertDecToStr(controlobject.Value)
         Next
 
         tempobject = Form1.SolTps3Pw
-        For i As Byte = 0 To 7 Step 1
+        For i As Byte = 0 To Form1.NrOfSolControls - 1 Step 1
             controlobject = tempobject.Pv(i + 1)
             dataString = dataString & ConvertDecToStr(controlobject.Value)
         Next
@@ -509,7 +498,7 @@ Module device_mod
 
         ' Ignition map 1 - Tps 1 - Angle column 
         tempobject = Form1.Ign1Tps1Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             datapos = GetDataPosition(dataString, "0a:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Angle(i + 1)
@@ -520,7 +509,7 @@ Module device_mod
 
         ' Ignition map 2 - Tps 1 - Angle column 
         tempobject = Form1.Ign2Tps1Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             datapos = GetDataPosition(dataString, "0b:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Angle(i + 1)
@@ -529,7 +518,7 @@ Module device_mod
 
         ' Ignition map 1 - Tps 2 - Angle column 
         tempobject = Form1.Ign1Tps2Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             datapos = GetDataPosition(dataString, "0c:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Angle(i + 1)
@@ -538,7 +527,7 @@ Module device_mod
 
         ' Ignition map 2 - Tps 2 - Angle column
         tempobject = Form1.Ign2Tps2Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             datapos = GetDataPosition(dataString, "0d:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Angle(i + 1)
@@ -547,7 +536,7 @@ Module device_mod
 
         ' Ignition map 1 - Tps 3 - Angle column 
         tempobject = Form1.Ign1Tps3Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             datapos = GetDataPosition(dataString, "0e:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Angle(i + 1)
@@ -556,7 +545,7 @@ Module device_mod
 
         ' Ignition map 2 - Tps 3 - Angle column 
         tempobject = Form1.Ign2Tps3Angle
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             datapos = GetDataPosition(dataString, "0f:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Angle(i + 1)
@@ -565,7 +554,7 @@ Module device_mod
 
         ' Ignition map 1 - Tps 1 - Rev limit row
         tempobject = Form1.Ign1Tps1Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             datapos = GetDataPosition(dataString, "10:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Rpm(i + 1)
@@ -574,7 +563,7 @@ Module device_mod
 
         ' Ignition map 2 - Tps 1 - Rev limit row
         tempobject = Form1.Ign2Tps1Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             datapos = GetDataPosition(dataString, "11:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Rpm(i + 1)
@@ -583,7 +572,7 @@ Module device_mod
 
         ' Ignition map 1 - Tps 2 - Rev limit row
         tempobject = Form1.Ign1Tps2Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             datapos = GetDataPosition(dataString, "12:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Rpm(i + 1)
@@ -592,7 +581,7 @@ Module device_mod
 
         ' Ignition map 2 - Tps 2 - Rev limit row
         tempobject = Form1.Ign2Tps2Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             datapos = GetDataPosition(dataString, "13:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Rpm(i + 1)
@@ -601,7 +590,7 @@ Module device_mod
 
         ' Ignition map 1 - Tps 3 - Rev limit row
         tempobject = Form1.Ign1Tps3Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             datapos = GetDataPosition(dataString, "14:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Rpm(i + 1)
@@ -610,7 +599,7 @@ Module device_mod
 
         ' Ignition map 2 - Tps 3 - Rev limit row
         tempobject = Form1.Ign2Tps3Rpm
-        For i As Byte = 0 To 11 Step 1
+        For i As Byte = 0 To Form1.NrOfIgnControls - 1 Step 1
             datapos = GetDataPosition(dataString, "15:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Rpm(i + 1)
@@ -647,7 +636,7 @@ Module device_mod
 
         ' Duty sol Tps 1 - Rev values row
         tempobject = Form1.SolTps1Rpm
-        For i As Byte = 0 To 7 Step 1
+        For i As Byte = 0 To Form1.NrOfSolControls - 1 Step 1
             datapos = GetDataPosition(dataString, "1a:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Rpm(i + 1)
@@ -656,7 +645,7 @@ Module device_mod
 
         ' Duty sol Tps 2 - Rev values row
         tempobject = Form1.SolTps2Rpm
-        For i As Byte = 0 To 7 Step 1
+        For i As Byte = 0 To Form1.NrOfSolControls - 1 Step 1
             datapos = GetDataPosition(dataString, "1b:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Rpm(i + 1)
@@ -665,7 +654,7 @@ Module device_mod
 
         ' Duty sol Tps 3 - Rev values row
         tempobject = Form1.SolTps3Rpm
-        For i As Byte = 0 To 7 Step 1
+        For i As Byte = 0 To Form1.NrOfSolControls - 1 Step 1
             datapos = GetDataPosition(dataString, "1c:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Rpm(i + 1)
@@ -674,7 +663,7 @@ Module device_mod
 
         ' Duty sol Tps 1 - Pw values
         tempobject = Form1.SolTps1Pw
-        For i As Byte = 0 To 7 Step 1
+        For i As Byte = 0 To Form1.NrOfSolControls - 1 Step 1
             datapos = GetDataPosition(dataString, "1d:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Pv(i + 1)
@@ -683,7 +672,7 @@ Module device_mod
 
         ' Duty sol Tps 2 - Pw values
         tempobject = Form1.SolTps2Pw
-        For i As Byte = 0 To 7 Step 1
+        For i As Byte = 0 To Form1.NrOfSolControls - 1 Step 1
             datapos = GetDataPosition(dataString, "1e:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Pv(i + 1)
@@ -692,7 +681,7 @@ Module device_mod
 
         ' Duty sol Tps 3 - Pw values
         tempobject = Form1.SolTps3Pw
-        For i As Byte = 0 To 7 Step 1
+        For i As Byte = 0 To Form1.NrOfSolControls - 1 Step 1
             datapos = GetDataPosition(dataString, "1f:", i)
             datalength = GetDataLength(dataString, datapos)
             controlobject = tempobject.Pv(i + 1)
@@ -978,7 +967,7 @@ Module device_mod
         ' Control rev points for duty solenoid TPS 3
         tempobject = Form1.SolTps3Rpm
 
-        For i As Byte = 1 To 7 Step 1
+        For i As Byte = 1 To Form1.NrOfSolControls - 1 Step 1
             controlobject = tempobject.Rpm(i)
             RpmCntl1 = controlobject.Value
 
@@ -996,7 +985,7 @@ Module device_mod
 
             tempobject = Form1.SolTps2Rpm
 
-            For i As Byte = 1 To 7 Step 1
+            For i As Byte = 1 To Form1.NrOfSolControls - 1 Step 1
                 controlobject = tempobject.Rpm(i)
                 RpmCntl1 = controlobject.Value
 
@@ -1012,7 +1001,7 @@ Module device_mod
             ' Control rev points for duty solenoid TPS 1
             tempobject = Form1.SolTps1Rpm
 
-            For i As Byte = 1 To 7 Step 1
+            For i As Byte = 1 To Form1.NrOfSolControls - 1 Step 1
                 controlobject = tempobject.Rpm(i)
                 RpmCntl1 = controlobject.Value
 
