@@ -76,10 +76,10 @@ Module ChartMod
     ''' points.
     ''' </summary>
     Public Sub DrawIgnChart1()
-        Dim A() As Decimal = New Decimal(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) {}
-        Dim B() As UInt16 = New UInt16(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) {}
-        Dim Temp As ClassDrawMap
-        Dim Temp1 As NumericUpDown
+        Dim angle() As Decimal = New Decimal(Form1.NrIgnPointsMap1.Value + 1) {}
+        Dim rpm() As UInt16 = New UInt16(Form1.NrIgnPointsMap1.Value + 1) {}
+        Dim tpsMap As ClassDrawMap
+        Dim nupdown As NumericUpDown
         ' This stays 0 unless a TPS checkbox is checked, which leaves the axis ending at 500 rpm.
         Dim BiggestRpm As UInt16 = 0
         ' Byte counter, so the loops assume point counts of at most 255.
@@ -89,157 +89,157 @@ Module ChartMod
             ' Only maps with at least one TPS curve checked can widen the shared speed axis. Each
             ' check reads the rpm box at the last point index.
             If Form1.CheckBoxMap1Tps3.Checked Or Form1.CheckBoxMap1Tps2.Checked Or Form1.CheckBoxMap1Tps1.Checked Then
-                Temp = Form1.Ign1Tps1Rpm
-                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
+                tpsMap = Form1.Ign1Tps1Rpm
+                nupdown = tpsMap.Rpm(Form1.NrIgnPointsMap1.Value)
                 ' A value above 65535 throws here. The empty Catch then ends drawing with the
                 ' chart partly updated.
-                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
-                Temp = Form1.Ign1Tps2Rpm
-                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
-                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
-                Temp = Form1.Ign1Tps3Rpm
-                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
-                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
-                Temp = Form1.Ign1Tps1Rpm
-                Temp1 = Temp.rpm(Form1.NrIgnPointsMap1.Value)
-                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
+                If nupdown.Value > BiggestRpm Then BiggestRpm = nupdown.Value
+                tpsMap = Form1.Ign1Tps2Rpm
+                nupdown = tpsMap.Rpm(Form1.NrIgnPointsMap1.Value)
+                If nupdown.Value > BiggestRpm Then BiggestRpm = nupdown.Value
+                tpsMap = Form1.Ign1Tps3Rpm
+                nupdown = tpsMap.Rpm(Form1.NrIgnPointsMap1.Value)
+                If nupdown.Value > BiggestRpm Then BiggestRpm = nupdown.Value
+                tpsMap = Form1.Ign1Tps1Rpm
+                nupdown = tpsMap.Rpm(Form1.NrIgnPointsMap1.Value)
+                If nupdown.Value > BiggestRpm Then BiggestRpm = nupdown.Value
             End If
             If Form1.CheckBoxMap2Tps3.Checked Or Form1.CheckBoxMap2Tps2.Checked Or Form1.CheckBoxMap2Tps1.Checked Then
-                Temp = Form1.Ign2Tps1Rpm
-                Temp1 = Temp.rpm(Form1.NrIgnPointsMap2.Value)
-                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
-                Temp = Form1.Ign2Tps2Rpm
-                Temp1 = Temp.rpm(Form1.NrIgnPointsMap2.Value)
-                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
-                Temp = Form1.Ign2Tps3Rpm
-                Temp1 = Temp.rpm(Form1.NrIgnPointsMap2.Value)
-                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
-                Temp = Form1.Ign2Tps1Rpm
-                Temp1 = Temp.rpm(Form1.NrIgnPointsMap2.Value)
-                If Temp1.Value > BiggestRpm Then BiggestRpm = System.Convert.ToUInt16(Temp1.Value)
+                tpsMap = Form1.Ign2Tps1Rpm
+                nupdown = tpsMap.Rpm(Form1.NrIgnPointsMap2.Value)
+                If nupdown.Value > BiggestRpm Then BiggestRpm = nupdown.Value
+                tpsMap = Form1.Ign2Tps2Rpm
+                nupdown = tpsMap.Rpm(Form1.NrIgnPointsMap2.Value)
+                If nupdown.Value > BiggestRpm Then BiggestRpm = nupdown.Value
+                tpsMap = Form1.Ign2Tps3Rpm
+                nupdown = tpsMap.Rpm(Form1.NrIgnPointsMap2.Value)
+                If nupdown.Value > BiggestRpm Then BiggestRpm = nupdown.Value
+                tpsMap = Form1.Ign2Tps1Rpm
+                nupdown = tpsMap.Rpm(Form1.NrIgnPointsMap2.Value)
+                If nupdown.Value > BiggestRpm Then BiggestRpm = nupdown.Value
             End If
 
-            Temp = Form1.Ign1Tps1Rpm
+            tpsMap = Form1.Ign1Tps1Rpm
             For Counter = 1 To Form1.NrIgnPointsMap1.Value
-                Temp1 = Temp.rpm(Counter)
-                ' B is UInt16, so fractional rpm entries are rounded when stored.
-                B(Counter) = Temp1.Value
+                nupdown = tpsMap.Rpm(Counter)
+                ' rpm is UInt16, so fractional rpm entries are rounded when stored.
+                rpm(Counter) = nupdown.Value
             Next
-            B(0) = 0
+            rpm(0) = 0
             ' For example, a largest rpm of 6500 puts the anchor and the axis end at 7000. A
             ' largest rpm above 65035 overflows UInt16 here.
-            B(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) = BiggestRpm + 500
+            rpm(Form1.NrIgnPointsMap1.Value + 1) = BiggestRpm + 500
             Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = 0
             Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = BiggestRpm + 500
-            Temp = Form1.Ign1Tps1Angle
+            tpsMap = Form1.Ign1Tps1Angle
             For Counter = 1 To Form1.NrIgnPointsMap1.Value
-                Temp1 = Temp.angle(Counter)
-                A(Counter) = Temp1.Value
+                nupdown = tpsMap.Angle(Counter)
+                angle(Counter) = nupdown.Value
             Next
             ' The anchors copy the first and last angles, so each curve runs flat from 0 rpm and
             ' out to the axis end.
-            A(0) = A(1)
-            A(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) = A(Form1.NrIgnPointsMap1.Value)
+            angle(0) = angle(1)
+            angle(Form1.NrIgnPointsMap1.Value + 1) = angle(Form1.NrIgnPointsMap1.Value)
             ' Ign1Tps1 is drawn as "TPS 0-33%" and Ign1Tps3 as "TPS 100%". Binding takes the
-            ' values now, so A and B can be refilled for the next curve.
-            Form1.ChartIgnMap.Series("Map #1 / TPS 0-33%").Points.DataBindXY(B, A)
+            ' values now, so angle and rpm can be refilled for the next curve.
+            Form1.ChartIgnMap.Series("Map #1 / TPS 0-33%").Points.DataBindXY(rpm, angle)
 
-            Temp = Form1.Ign1Tps2Rpm
+            tpsMap = Form1.Ign1Tps2Rpm
             For Counter = 1 To Form1.NrIgnPointsMap1.Value
-                Temp1 = Temp.rpm(Counter)
-                B(Counter) = Temp1.Value
+                nupdown = tpsMap.Rpm(Counter)
+                rpm(Counter) = nupdown.Value
             Next
-            B(0) = 0
-            B(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) = BiggestRpm + 500
+            rpm(0) = 0
+            rpm(Form1.NrIgnPointsMap1.Value + 1) = BiggestRpm + 500
             Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = 0
             Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = BiggestRpm + 500
-            Temp = Form1.Ign1Tps2Angle
+            tpsMap = Form1.Ign1Tps2Angle
             For Counter = 1 To Form1.NrIgnPointsMap1.Value
-                Temp1 = Temp.angle(Counter)
-                A(Counter) = Temp1.Value
+                nupdown = tpsMap.Angle(Counter)
+                angle(Counter) = nupdown.Value
             Next
-            A(0) = A(1)
-            A(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) = A(Form1.NrIgnPointsMap1.Value)
-            Form1.ChartIgnMap.Series("Map #1 / TPS 66%").Points.DataBindXY(B, A)
+            angle(0) = angle(1)
+            angle(Form1.NrIgnPointsMap1.Value + 1) = angle(Form1.NrIgnPointsMap1.Value)
+            Form1.ChartIgnMap.Series("Map #1 / TPS 66%").Points.DataBindXY(rpm, angle)
 
 
-            Temp = Form1.Ign1Tps3Rpm
+            tpsMap = Form1.Ign1Tps3Rpm
             For Counter = 1 To Form1.NrIgnPointsMap1.Value
-                Temp1 = Temp.rpm(Counter)
-                B(Counter) = Temp1.Value
+                nupdown = tpsMap.Rpm(Counter)
+                rpm(Counter) = nupdown.Value
             Next
-            B(0) = 0
-            B(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) = BiggestRpm + 500
+            rpm(0) = 0
+            rpm(Form1.NrIgnPointsMap1.Value + 1) = BiggestRpm + 500
             Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = 0
             Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = BiggestRpm + 500
-            Temp = Form1.Ign1Tps3Angle
+            tpsMap = Form1.Ign1Tps3Angle
             For Counter = 1 To Form1.NrIgnPointsMap1.Value
-                Temp1 = Temp.angle(Counter)
-                A(Counter) = Temp1.Value
+                nupdown = tpsMap.Angle(Counter)
+                angle(Counter) = nupdown.Value
             Next
-            A(0) = A(1)
-            A(System.Convert.ToInt32(Form1.NrIgnPointsMap1.Value + 1)) = A(Form1.NrIgnPointsMap1.Value)
-            Form1.ChartIgnMap.Series("Map #1 / TPS 100%").Points.DataBindXY(B, A)
+            angle(0) = angle(1)
+            angle(Form1.NrIgnPointsMap1.Value + 1) = angle(Form1.NrIgnPointsMap1.Value)
+            Form1.ChartIgnMap.Series("Map #1 / TPS 100%").Points.DataBindXY(rpm, angle)
 
             ' Resized to the Map 2 count. Every index from 0 to N+1 is rewritten before each bind,
             ' so values kept from Map 1 are never plotted.
-            ReDim Preserve B(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1))
-            ReDim Preserve A(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1))
+            ReDim Preserve rpm(Form1.NrIgnPointsMap2.Value + 1)
+            ReDim Preserve angle(Form1.NrIgnPointsMap2.Value + 1)
 
-            Temp = Form1.Ign2Tps1Rpm
+            tpsMap = Form1.Ign2Tps1Rpm
             For Counter = 1 To Form1.NrIgnPointsMap2.Value
-                Temp1 = Temp.rpm(Counter)
-                B(Counter) = Temp1.Value
+                nupdown = tpsMap.Rpm(Counter)
+                rpm(Counter) = nupdown.Value
             Next
-            B(0) = 0
-            B(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1)) = BiggestRpm + 500
-            Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = B(0)
+            rpm(0) = 0
+            rpm(Form1.NrIgnPointsMap2.Value + 1) = BiggestRpm + 500
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = rpm(0)
             Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = BiggestRpm + 500
-            Temp = Form1.Ign2Tps1Angle
+            tpsMap = Form1.Ign2Tps1Angle
             For Counter = 1 To Form1.NrIgnPointsMap2.Value
-                Temp1 = Temp.angle(Counter)
-                A(Counter) = Temp1.Value
+                nupdown = tpsMap.Angle(Counter)
+                angle(Counter) = nupdown.Value
             Next
-            A(0) = A(1)
-            A(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1)) = A(Form1.NrIgnPointsMap2.Value)
-            Form1.ChartIgnMap.Series("Map #2 / TPS 0-33%").Points.DataBindXY(B, A)
+            angle(0) = angle(1)
+            angle(Form1.NrIgnPointsMap2.Value + 1) = angle(Form1.NrIgnPointsMap2.Value)
+            Form1.ChartIgnMap.Series("Map #2 / TPS 0-33%").Points.DataBindXY(rpm, angle)
 
 
-            Temp = Form1.Ign2Tps2Rpm
+            tpsMap = Form1.Ign2Tps2Rpm
             For Counter = 1 To Form1.NrIgnPointsMap2.Value
-                Temp1 = Temp.rpm(Counter)
-                B(Counter) = Temp1.Value
+                nupdown = tpsMap.Rpm(Counter)
+                rpm(Counter) = nupdown.Value
             Next
-            B(0) = 0
-            B(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1)) = BiggestRpm + 500
-            Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = B(0)
+            rpm(0) = 0
+            rpm(Form1.NrIgnPointsMap2.Value + 1) = BiggestRpm + 500
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = rpm(0)
             Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = BiggestRpm + 500
-            Temp = Form1.Ign2Tps2Angle
+            tpsMap = Form1.Ign2Tps2Angle
             For Counter = 1 To Form1.NrIgnPointsMap2.Value
-                Temp1 = Temp.angle(Counter)
-                A(Counter) = Temp1.Value
+                nupdown = tpsMap.Angle(Counter)
+                angle(Counter) = nupdown.Value
             Next
-            A(0) = A(1)
-            A(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1)) = A(Form1.NrIgnPointsMap2.Value)
-            Form1.ChartIgnMap.Series("Map #2 / TPS 66%").Points.DataBindXY(B, A)
+            angle(0) = angle(1)
+            angle(Form1.NrIgnPointsMap2.Value + 1) = angle(Form1.NrIgnPointsMap2.Value)
+            Form1.ChartIgnMap.Series("Map #2 / TPS 66%").Points.DataBindXY(rpm, angle)
 
-            Temp = Form1.Ign2Tps3Rpm
+            tpsMap = Form1.Ign2Tps3Rpm
             For Counter = 1 To Form1.NrIgnPointsMap2.Value
-                Temp1 = Temp.rpm(Counter)
-                B(Counter) = Temp1.Value
+                nupdown = tpsMap.Rpm(Counter)
+                rpm(Counter) = nupdown.Value
             Next
-            B(0) = 0
-            B(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1)) = BiggestRpm + 500
-            Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = B(0)
+            rpm(0) = 0
+            rpm(Form1.NrIgnPointsMap2.Value + 1) = BiggestRpm + 500
+            Form1.ChartIgnMap.ChartAreas(0).AxisX.Minimum = rpm(0)
             Form1.ChartIgnMap.ChartAreas(0).AxisX.Maximum = BiggestRpm + 500
-            Temp = Form1.Ign2Tps3Angle
+            tpsMap = Form1.Ign2Tps3Angle
             For Counter = 1 To Form1.NrIgnPointsMap2.Value
-                Temp1 = Temp.angle(Counter)
-                A(Counter) = Temp1.Value
+                nupdown = tpsMap.Angle(Counter)
+                angle(Counter) = nupdown.Value
             Next
-            A(0) = A(1)
-            A(System.Convert.ToInt32(Form1.NrIgnPointsMap2.Value + 1)) = A(Form1.NrIgnPointsMap2.Value)
-            Form1.ChartIgnMap.Series("Map #2 / TPS 100%").Points.DataBindXY(B, A)
+            angle(0) = angle(1)
+            angle(Form1.NrIgnPointsMap2.Value + 1) = angle(Form1.NrIgnPointsMap2.Value)
+            Form1.ChartIgnMap.Series("Map #2 / TPS 100%").Points.DataBindXY(rpm, angle)
         Catch
         End Try
     End Sub
