@@ -74,7 +74,7 @@ Module ChartSolMapMod
                 maxRpm = nupdown.Value
             End If
 
-            'tps 67-100%
+            'tps 0-33%
             tpsMap = Form1.SolTps1Rpm
             For i = 1 To 8
                 nupdown = tpsMap.Rpm(i)
@@ -121,7 +121,7 @@ Module ChartSolMapMod
             Form1.ChartSolMap.Series("TPS 34-66%").Points.DataBindXY(rpm, pwm)
             '-----------------
 
-            'tps 0-33%
+            'tps 67-100%
             tpsMap = Form1.SolTps3Rpm
             For i = 1 To 8
                 nupdown = tpsMap.Rpm(i)
