@@ -24,11 +24,11 @@ Partial Class Form1
         Me.LabelProgram = New System.Windows.Forms.Label()
         Me.ButtonProgram = New System.Windows.Forms.Button()
         Me.GroupBox4 = New System.Windows.Forms.GroupBox()
-        Me.TextBoxSoftwareVer = New System.Windows.Forms.Label()
+        Me.LabelSoftwareVer = New System.Windows.Forms.Label()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
-        Me.TextBoxAVRconnect = New System.Windows.Forms.Label()
+        Me.LabelAvrConnect = New System.Windows.Forms.Label()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
-        Me.TextBoxFTconnect = New System.Windows.Forms.Label()
+        Me.LabelFtConnect = New System.Windows.Forms.Label()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OpenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -276,7 +276,7 @@ Partial Class Form1
         '
         'GroupBox4
         '
-        Me.GroupBox4.Controls.Add(Me.TextBoxSoftwareVer)
+        Me.GroupBox4.Controls.Add(Me.LabelSoftwareVer)
         Me.GroupBox4.ForeColor = System.Drawing.SystemColors.WindowText
         Me.GroupBox4.Location = New System.Drawing.Point(465, 36)
         Me.GroupBox4.Name = "GroupBox4"
@@ -285,19 +285,19 @@ Partial Class Form1
         Me.GroupBox4.TabStop = False
         Me.GroupBox4.Text = "Product Software ver."
         '
-        'TextBoxSoftwareVer
+        'LabelSoftwareVer
         '
-        Me.TextBoxSoftwareVer.BackColor = System.Drawing.Color.Gainsboro
-        Me.TextBoxSoftwareVer.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.TextBoxSoftwareVer.Location = New System.Drawing.Point(14, 20)
-        Me.TextBoxSoftwareVer.Name = "TextBoxSoftwareVer"
-        Me.TextBoxSoftwareVer.Size = New System.Drawing.Size(100, 20)
-        Me.TextBoxSoftwareVer.TabIndex = 21
-        Me.TextBoxSoftwareVer.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LabelSoftwareVer.BackColor = System.Drawing.Color.Gainsboro
+        Me.LabelSoftwareVer.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LabelSoftwareVer.Location = New System.Drawing.Point(14, 20)
+        Me.LabelSoftwareVer.Name = "LabelSoftwareVer"
+        Me.LabelSoftwareVer.Size = New System.Drawing.Size(100, 20)
+        Me.LabelSoftwareVer.TabIndex = 21
+        Me.LabelSoftwareVer.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'GroupBox3
         '
-        Me.GroupBox3.Controls.Add(Me.TextBoxAVRconnect)
+        Me.GroupBox3.Controls.Add(Me.LabelAvrConnect)
         Me.GroupBox3.ForeColor = System.Drawing.SystemColors.WindowText
         Me.GroupBox3.Location = New System.Drawing.Point(331, 36)
         Me.GroupBox3.Name = "GroupBox3"
@@ -306,20 +306,20 @@ Partial Class Form1
         Me.GroupBox3.TabStop = False
         Me.GroupBox3.Text = "Product Connected"
         '
-        'TextBoxAVRconnect
+        'LabelAvrConnect
         '
-        Me.TextBoxAVRconnect.BackColor = System.Drawing.Color.Salmon
-        Me.TextBoxAVRconnect.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.TextBoxAVRconnect.Location = New System.Drawing.Point(14, 20)
-        Me.TextBoxAVRconnect.Name = "TextBoxAVRconnect"
-        Me.TextBoxAVRconnect.Size = New System.Drawing.Size(100, 20)
-        Me.TextBoxAVRconnect.TabIndex = 21
-        Me.TextBoxAVRconnect.Text = "not connected"
-        Me.TextBoxAVRconnect.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LabelAvrConnect.BackColor = System.Drawing.Color.Salmon
+        Me.LabelAvrConnect.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LabelAvrConnect.Location = New System.Drawing.Point(14, 20)
+        Me.LabelAvrConnect.Name = "LabelAvrConnect"
+        Me.LabelAvrConnect.Size = New System.Drawing.Size(100, 20)
+        Me.LabelAvrConnect.TabIndex = 21
+        Me.LabelAvrConnect.Text = "not connected"
+        Me.LabelAvrConnect.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.TextBoxFTconnect)
+        Me.GroupBox2.Controls.Add(Me.LabelFtConnect)
         Me.GroupBox2.ForeColor = System.Drawing.SystemColors.WindowText
         Me.GroupBox2.Location = New System.Drawing.Point(197, 36)
         Me.GroupBox2.Name = "GroupBox2"
@@ -328,16 +328,16 @@ Partial Class Form1
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "Programmer"
         '
-        'TextBoxFTconnect
+        'LabelFtConnect
         '
-        Me.TextBoxFTconnect.BackColor = System.Drawing.Color.Salmon
-        Me.TextBoxFTconnect.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.TextBoxFTconnect.Location = New System.Drawing.Point(14, 20)
-        Me.TextBoxFTconnect.Name = "TextBoxFTconnect"
-        Me.TextBoxFTconnect.Size = New System.Drawing.Size(100, 20)
-        Me.TextBoxFTconnect.TabIndex = 21
-        Me.TextBoxFTconnect.Text = "not connected"
-        Me.TextBoxFTconnect.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LabelFtConnect.BackColor = System.Drawing.Color.Salmon
+        Me.LabelFtConnect.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LabelFtConnect.Location = New System.Drawing.Point(14, 20)
+        Me.LabelFtConnect.Name = "LabelFtConnect"
+        Me.LabelFtConnect.Size = New System.Drawing.Size(100, 20)
+        Me.LabelFtConnect.TabIndex = 21
+        Me.LabelFtConnect.Text = "not connected"
+        Me.LabelFtConnect.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'MenuStrip1
         '

@@ -607,22 +607,22 @@ exitConnect:
                 TabControl1.Enabled = False
 
                 FileToolStripMenuItem.Enabled = False
-                TextBoxFTconnect.BackColor = Color.Salmon
-                TextBoxFTconnect.Text = "not connected"
+                LabelFtConnect.BackColor = Color.Salmon
+                LabelFtConnect.Text = "not connected"
             End If
 
             If (ftConnectStatus = 1) Then
                 TabControl1.Enabled = True
                 FileToolStripMenuItem.Enabled = True
-                TextBoxFTconnect.BackColor = Color.LightGreen
-                TextBoxFTconnect.Text = "connected"
+                LabelFtConnect.BackColor = Color.LightGreen
+                LabelFtConnect.Text = "connected"
             End If
 
             If (avrConnectStatus = 0) Then
-                TextBoxAVRconnect.BackColor = Color.Salmon
-                TextBoxAVRconnect.Text = "not connected"
-                TextBoxSoftwareVer.BackColor = Color.Gainsboro
-                TextBoxSoftwareVer.Text = ""
+                LabelAvrConnect.BackColor = Color.Salmon
+                LabelAvrConnect.Text = "not connected"
+                LabelSoftwareVer.BackColor = Color.Gainsboro
+                LabelSoftwareVer.Text = ""
                 ButtonRead.Enabled = False
                 ButtonProgram.Enabled = False
 
@@ -643,12 +643,12 @@ exitConnect:
             End If
 
             If (avrConnectStatus = 1) Then
-                TextBoxAVRconnect.BackColor = Color.SkyBlue
+                LabelAvrConnect.BackColor = Color.SkyBlue
 
                 ' Read, Program and the monitor are enabled only for this exact ident, the same
                 ' name that files are checked against.
                 If (AvrDeviceVerTxt = DEVICE_NAME) Then
-                    TextBoxAVRconnect.Text = AvrDeviceVerTxt
+                    LabelAvrConnect.Text = AvrDeviceVerTxt
                     ButtonRead.Enabled = True
                     ButtonProgram.Enabled = True
 
@@ -658,16 +658,16 @@ exitConnect:
                 End If
 
                 If (AvrDeviceVerTxt <> DEVICE_NAME) Then
-                    TextBoxAVRconnect.Text = "not supported"
+                    LabelAvrConnect.Text = "not supported"
                     ButtonRead.Enabled = False
                     ButtonProgram.Enabled = False
 
                     ConnectToolStripMenuItem.Enabled = False
                 End If
 
-                TextBoxSoftwareVer.BackColor = Color.SkyBlue
+                LabelSoftwareVer.BackColor = Color.SkyBlue
 
-                TextBoxSoftwareVer.Text = AvrSoftwareVer
+                LabelSoftwareVer.Text = AvrSoftwareVer
 
             End If
 

@@ -11,11 +11,11 @@ Partial Class Form1
     Friend WithEvents LabelProgram As System.Windows.Forms.Label
     Friend WithEvents ButtonProgram As System.Windows.Forms.Button
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
-    Friend WithEvents TextBoxSoftwareVer As System.Windows.Forms.Label
+    Friend WithEvents LabelSoftwareVer As System.Windows.Forms.Label
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
-    Friend WithEvents TextBoxAVRconnect As System.Windows.Forms.Label
+    Friend WithEvents LabelAvrConnect As System.Windows.Forms.Label
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents TextBoxFTconnect As System.Windows.Forms.Label
+    Friend WithEvents LabelFtConnect As System.Windows.Forms.Label
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

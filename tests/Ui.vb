@@ -61,7 +61,7 @@ Module Ui
 
     Function Connected() As Form1
         Dim form As Form1 = FreshForm1()
-        PumpUntil(Function() form.TextBoxAVRconnect.Text = DEVICE_NAME)
+        PumpUntil(Function() form.LabelAvrConnect.Text = DEVICE_NAME)
         Return form
     End Function
 
