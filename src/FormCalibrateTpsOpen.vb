@@ -66,7 +66,7 @@ ErrCom:
         Me.Close()
     End Sub
 
-    Private Sub ButtonOk_Click(sender As System.Object, e As System.EventArgs) Handles ButtonOk.Click
+    Protected Overridable Sub ButtonOk_Click(sender As System.Object, e As System.EventArgs) Handles ButtonOk.Click
         ' Open must be at least 100 above closed: closed 120 needs open 220 or more, else nothing
         ' is written.
         If CDbl(Form1.TpsClose.Value + 100) > CDbl(LabelTps.Text) Then
