@@ -55,8 +55,9 @@ Module Func_mod
         If position >= 0 Then
             position += tag.Length
             For i As Integer = 1 To index
-                If GetDataLength(text, position) = 0 Then Exit For
-                position += GetDataLength(text, position) + 1
+                Dim length As Integer = GetDataLength(text, position)
+                If length = 0 Then Exit For
+                position += length + 1
             Next
         End If
         If position < 0 OrElse GetDataLength(text, position) = 0 Then
